@@ -8,7 +8,7 @@ Public Class Dialog1
     ''' HOMEPATH holds no drive letter, so sign.txt and the logs resolve against the current drive.
     ''' </summary>
     Public Path As String = System.Environment.GetEnvironmentVariable("HOMEPATH") & "\"
-    Public SysPath As String = System.Environment.SystemDirectory
+    Public SysPath As String = System.Environment.GetEnvironmentVariable("SystemRoot") & "\system32"
     ''' <summary>
     ''' Drops the last 9 characters of the system folder, which is the length of "\system32". For
     ''' example, "C:\Windows\system32" (19 characters) becomes "C:\Windows" (10 characters).
