@@ -5,9 +5,9 @@ Imports System.IO
 Public Class Dialog1
     Public code As New Hashtable
     ''' <summary>
-    ''' HOMEPATH holds no drive letter, so sign.txt and the logs resolve against the current drive.
+    ''' HOMEPATH holds no drive letter, so HOMEDRIVE goes before it; sign.txt and the logs live there.
     ''' </summary>
-    Public Path As String = System.Environment.GetEnvironmentVariable("HOMEPATH") & "\"
+    Public Path As String = System.Environment.GetEnvironmentVariable("HOMEDRIVE") & System.Environment.GetEnvironmentVariable("HOMEPATH") & "\"
     Public SysPath As String = System.Environment.GetEnvironmentVariable("SystemRoot") & "\system32"
     ''' <summary>
     ''' Drops the last 9 characters of the system folder, which is the length of "\system32". For
@@ -57,11 +57,20 @@ Public Class Dialog1
         System.Windows.Forms.Application.DoEvents()
     End Sub
     Sub checksign(ByVal strProcPath As String)
-        Dim fs As New FileStream(strProcPath, FileMode.Open, FileAccess.Read)
         Dim shaM As New SHA512Managed()
-        Dim HashValue() As Byte = shaM.ComputeHash(fs)
+        Dim HashValue() As Byte
         Dim x As String
-        fs.Close()
+        Try
+            Dim fs As New FileStream(strProcPath, FileMode.Open, FileAccess.Read)
+            Try
+                HashValue = shaM.ComputeHash(fs)
+            Finally
+                fs.Close()
+            End Try
+        Catch ex As Exception
+            ' A file that can't be opened or read is skipped, as in rec, and the pass goes on.
+            Exit Sub
+        End Try
         ' checksign and trustsign must turn the hash into text the same way, or every stored entry
         ' compares as Modified.
         x = System.Text.Encoding.ASCII.GetString(HashValue)
@@ -83,11 +92,20 @@ Public Class Dialog1
 
     End Sub
     Sub trustsign(ByVal strProcPath As String)
-        Dim fs As New FileStream(strProcPath, FileMode.Open, FileAccess.Read)
         Dim shaM As New SHA512Managed()
-        Dim HashValue() As Byte = shaM.ComputeHash(fs)
+        Dim HashValue() As Byte
         Dim x As String
-        fs.Close()
+        Try
+            Dim fs As New FileStream(strProcPath, FileMode.Open, FileAccess.Read)
+            Try
+                HashValue = shaM.ComputeHash(fs)
+            Finally
+                fs.Close()
+            End Try
+        Catch ex As Exception
+            ' A file that can't be opened or read is skipped, as in rec, and the pass goes on.
+            Exit Sub
+        End Try
         x = System.Text.Encoding.ASCII.GetString(HashValue)
         If code.Contains(strProcPath) Then
             If x = code.Item(strProcPath).ToString Then
@@ -110,16 +128,16 @@ Public Class Dialog1
         FileClose(1)
     End Sub
     ''' <summary>
-    ''' If sign.txt is missing, unreadable or cut short, code stays empty and a scan reports every
-    ''' file as New.
+    ''' If sign.txt is missing or unreadable, code stays empty and a scan reports every file as
+    ''' New; if it is cut short, the entries before the cut are kept.
     ''' </summary>
     Sub getsign()
         code.Clear()
         Try
-            Dim FS As New FileStream(Path & "sign.txt", FileMode.Open)
+            Dim FS As New FileStream(Path & "sign.txt", FileMode.Open, FileAccess.Read)
+            Dim loaded As New Hashtable
             Try
                 Dim reader As New BinaryReader(FS)
-                Dim loaded As New Hashtable
                 ' The format is an Int32 count followed by key/value pairs of length-prefixed
                 ' strings, matching writesign.
                 Dim count As Integer = reader.ReadInt32()
@@ -127,9 +145,9 @@ Public Class Dialog1
                     Dim key As String = reader.ReadString()
                     loaded(key) = reader.ReadString()
                 Next
-                code = loaded
             Catch se As EndOfStreamException
             Finally
+                code = loaded
                 FS.Close()
             End Try
         Catch ex As Exception

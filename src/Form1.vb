@@ -60,9 +60,10 @@ Public Class Form1
                 If Not Dialog1.code.Contains(strProcPath) Then
                     alert(strProcPath & "  New")
                 Else
-                    Dim fs As New FileStream(strProcPath, FileMode.Open, FileAccess.Read)
-                    Dim HashValue() As Byte = New SHA512Managed().ComputeHash(fs)
-                    fs.Close()
+                    Dim HashValue() As Byte
+                    Using fs As New FileStream(strProcPath, FileMode.Open, FileAccess.Read)
+                        HashValue = New SHA512Managed().ComputeHash(fs)
+                    End Using
                     If System.Text.Encoding.ASCII.GetString(HashValue) <> Dialog1.code.Item(strProcPath).ToString Then
                         alert(strProcPath & "  Modified")
                     End If

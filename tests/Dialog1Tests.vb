@@ -23,8 +23,12 @@ Public Class Dialog1Tests
         For Each name As String In {"a.exe", "b.dll", "c.ocx", "notes.txt", "ProgramManager.exe", "system32/d.exe", "system32/e.DLL", "system32/f.txt"}
             File.WriteAllText(win & "/" & name, name)
         Next
+        ' A file held open by another program can't be read; both passes skip it and go on.
+        Dim locked As New FileStream(win & "/system32/d.exe", FileMode.Open, FileAccess.Read, FileShare.None)
         Dim dlg As ProgramManager.Dialog1 = NewDialog(home, win)
         dlg.hevent()
+        Assert.True(dlg.trust.Enabled)
+        locked.Close()
 
         Dim check As ProgramManager.Dialog1 = NewDialog(home, win)
         check.getsign()
@@ -33,12 +37,16 @@ Public Class Dialog1Tests
             keys.Add(key)
         Next
         keys.Sort()
-        Assert.Equal({win & "/a.exe", win & "/b.dll", win & "/c.ocx", win & "/system32/d.exe", win & "/system32/e.dll"}, keys.ToArray())
+        Assert.Equal({win & "/a.exe", win & "/b.dll", win & "/c.ocx", win & "/system32/e.dll"}, keys.ToArray())
 
         Dim signed() As Byte = File.ReadAllBytes(home & "/sign.txt")
         File.AppendAllText(win & "/b.dll", "changed")
         File.WriteAllText(win & "/system32/g.ocx", "added")
-        NewDialog(home, win).hevent2()
+        locked = New FileStream(win & "/system32/d.exe", FileMode.Open, FileAccess.Read, FileShare.None)
+        Dim scan As ProgramManager.Dialog1 = NewDialog(home, win)
+        scan.hevent2()
+        locked.Close()
+        Assert.True(scan.scan.Enabled)
         Assert.Equal({"""" & win & "/b.dll  Modified""", """" & win & "/system32/g.ocx  New"""}, File.ReadAllLines(home & "/warning.log"))
         Assert.Equal(signed, File.ReadAllBytes(home & "/sign.txt"))
     End Sub
@@ -62,18 +70,26 @@ Public Class Dialog1Tests
     End Sub
 
     <Fact>
-    Public Sub CutShortSignaturesLeaveTheTableEmptySoFilesScanAsNew()
+    Public Sub TrustKeepsTheSignaturesThatSignTxtStillHolds()
         Dim home As String = NewFolder(), win As String = NewFolder()
         Directory.CreateDirectory(win & "/system32")
         File.WriteAllText(win & "/a.exe", "a")
+        File.WriteAllText(win & "/b.exe", "b")
         NewDialog(home, win).hevent()
+        File.Delete(win & "/a.exe")
+        File.Delete(win & "/b.exe")
+        Dim check As ProgramManager.Dialog1 = NewDialog(home, win)
+        ' Another program reading sign.txt doesn't stop it being read.
+        Using reader As New FileStream(home & "/sign.txt", FileMode.Open, FileAccess.Read, FileShare.Read)
+            check.getsign()
+        End Using
+        Assert.Equal(2, check.code.Count)
+
+        ' Cut short in the last entry: a trust pass keeps the entry before the cut.
         Dim signed() As Byte = File.ReadAllBytes(home & "/sign.txt")
         File.WriteAllBytes(home & "/sign.txt", signed.Take(signed.Length - 5).ToArray())
-
-        Dim dlg As ProgramManager.Dialog1 = NewDialog(home, win)
-        dlg.getsign()
-        Assert.Equal(0, dlg.code.Count)
-        dlg.hevent2()
-        Assert.Equal({"""" & win & "/a.exe  New"""}, File.ReadAllLines(home & "/warning.log"))
+        NewDialog(home, win).hevent()
+        check.getsign()
+        Assert.Equal(1, check.code.Count)
     End Sub
 End Class
