@@ -2,11 +2,9 @@ Public Class Form1Tests
     Shared ReadOnly home As String = SetHome()
 
     Private Shared Function SetHome() As String
-        Dim drive As String = Dialog1Tests.NewFolder()
-        Directory.CreateDirectory(drive & "/home")
-        Environment.SetEnvironmentVariable("HOMEDRIVE", drive)
-        Environment.SetEnvironmentVariable("HOMEPATH", "\home")
-        Return drive & "/home"
+        Dim dir As String = Dialog1Tests.NewFolder()
+        Environment.SetEnvironmentVariable("HOMEPATH", dir)
+        Return dir
     End Function
 
     ' Shows a new main window as the program starts it, with the watch switched on.
