@@ -169,7 +169,7 @@ Public Class Dialog1
         End Try
         Displ("Signatures updated.")
     End Sub
-    Sub hevent9()
+    Sub trustcomputer()
         LinkLabel1.Enabled = False
         ' Existing entries are loaded first so they are written back along with the new ones.
         getsign()
@@ -207,7 +207,7 @@ Public Class Dialog1
         Return (a)
     End Function
 
-    Sub hevent()
+    Sub trustsystem()
         trust.Enabled = False
         getsign()
         Dim di As New IO.DirectoryInfo(WinPath)
@@ -234,7 +234,7 @@ Public Class Dialog1
         writesign()
         trust.Enabled = True
     End Sub
-    Sub hevent2()
+    Sub scansystem()
         scan.Enabled = False
         getsign()
         Dim diar1 As IO.FileInfo()
@@ -263,14 +263,14 @@ Public Class Dialog1
     Private Sub scan_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles scan.LinkClicked
 
         ProgressBar1.Visible = True
-        hevent2()
+        scansystem()
         ProgressBar1.Visible = False
     End Sub
 
     Private Sub trust_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles trust.LinkClicked
 
         ProgressBar1.Visible = True
-        hevent()
+        trustsystem()
         ProgressBar1.Visible = False
 
     End Sub
@@ -285,7 +285,7 @@ Public Class Dialog1
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ProgressBar1.Visible = True
-        hevent9()
+        trustcomputer()
         ProgressBar1.Visible = False
 
     End Sub

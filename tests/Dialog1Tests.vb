@@ -26,7 +26,7 @@ Public Class Dialog1Tests
         ' A file held open by another program can't be read; both passes skip it and go on.
         Dim locked As New FileStream(win & "/system32/d.exe", FileMode.Open, FileAccess.Read, FileShare.None)
         Dim dlg As ProgramManager.Dialog1 = NewDialog(home, win)
-        dlg.hevent()
+        dlg.trustsystem()
         Assert.True(dlg.trust.Enabled)
         locked.Close()
 
@@ -44,7 +44,7 @@ Public Class Dialog1Tests
         File.WriteAllText(win & "/system32/g.ocx", "added")
         locked = New FileStream(win & "/system32/d.exe", FileMode.Open, FileAccess.Read, FileShare.None)
         Dim scan As ProgramManager.Dialog1 = NewDialog(home, win)
-        scan.hevent2()
+        scan.scansystem()
         locked.Close()
         Assert.True(scan.scan.Enabled)
         Assert.Equal({"""" & win & "/b.dll  Modified""", """" & win & "/system32/g.ocx  New"""}, File.ReadAllLines(home & "/warning.log"))
@@ -75,7 +75,7 @@ Public Class Dialog1Tests
         Directory.CreateDirectory(win & "/system32")
         File.WriteAllText(win & "/a.exe", "a")
         File.WriteAllText(win & "/b.exe", "b")
-        NewDialog(home, win).hevent()
+        NewDialog(home, win).trustsystem()
         File.Delete(win & "/a.exe")
         File.Delete(win & "/b.exe")
         Dim check As ProgramManager.Dialog1 = NewDialog(home, win)
@@ -88,7 +88,7 @@ Public Class Dialog1Tests
         ' Cut short in the last entry: a trust pass keeps the entry before the cut.
         Dim signed() As Byte = File.ReadAllBytes(home & "/sign.txt")
         File.WriteAllBytes(home & "/sign.txt", signed.Take(signed.Length - 5).ToArray())
-        NewDialog(home, win).hevent()
+        NewDialog(home, win).trustsystem()
         check.getsign()
         Assert.Equal(1, check.code.Count)
     End Sub
