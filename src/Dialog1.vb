@@ -174,7 +174,6 @@ Public Class Dialog1
         ' Existing entries are loaded first so they are written back along with the new ones.
         getsign()
         Dim drive As IO.DriveInfo
-        Dim ext As String = ""
         For Each drive In IO.DriveInfo.GetDrives
             ' only searches fixed drives
             If drive.DriveType <> IO.DriveType.Fixed Then Continue For
