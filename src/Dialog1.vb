@@ -56,24 +56,27 @@ Public Class Dialog1
         System.Threading.Thread.Sleep(100)
         System.Windows.Forms.Application.DoEvents()
     End Sub
-    Sub checksign(ByVal strProcPath As String)
+    ''' <summary>
+    ''' The SHA-512 hash of a file as the text that sign.txt stores, or Nothing if the file can't be
+    ''' opened or read. checksign, trustsign and Form1's watch all compare through it, so a stored
+    ''' entry and a new hash always have the same text form.
+    ''' </summary>
+    Function filesign(ByVal strProcPath As String) As String
         Dim shaM As New SHA512Managed()
         Dim HashValue() As Byte
-        Dim x As String
         Try
-            Dim fs As New FileStream(strProcPath, FileMode.Open, FileAccess.Read)
-            Try
+            Using fs As New FileStream(strProcPath, FileMode.Open, FileAccess.Read)
                 HashValue = shaM.ComputeHash(fs)
-            Finally
-                fs.Close()
-            End Try
+            End Using
         Catch ex As Exception
-            ' A file that can't be opened or read is skipped, as in rec, and the pass goes on.
-            Exit Sub
+            Return Nothing
         End Try
-        ' checksign and trustsign must turn the hash into text the same way, or every stored entry
-        ' compares as Modified.
-        x = System.Text.Encoding.ASCII.GetString(HashValue)
+        Return System.Text.Encoding.ASCII.GetString(HashValue)
+    End Function
+    Sub checksign(ByVal strProcPath As String)
+        Dim x As String = filesign(strProcPath)
+        ' A file that can't be opened or read is skipped, as in rec, and the pass goes on.
+        If x Is Nothing Then Exit Sub
         ' Callers pass lowercased paths, so keys are case-folded and every caller must keep using
         ' LCase.
         If code.Contains(strProcPath) Then
@@ -92,21 +95,8 @@ Public Class Dialog1
 
     End Sub
     Sub trustsign(ByVal strProcPath As String)
-        Dim shaM As New SHA512Managed()
-        Dim HashValue() As Byte
-        Dim x As String
-        Try
-            Dim fs As New FileStream(strProcPath, FileMode.Open, FileAccess.Read)
-            Try
-                HashValue = shaM.ComputeHash(fs)
-            Finally
-                fs.Close()
-            End Try
-        Catch ex As Exception
-            ' A file that can't be opened or read is skipped, as in rec, and the pass goes on.
-            Exit Sub
-        End Try
-        x = System.Text.Encoding.ASCII.GetString(HashValue)
+        Dim x As String = filesign(strProcPath)
+        If x Is Nothing Then Exit Sub
         If code.Contains(strProcPath) Then
             If x = code.Item(strProcPath).ToString Then
                 Me.Displ(strProcPath & "  Ok")

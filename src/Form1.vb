@@ -1,7 +1,3 @@
-Imports System.Security.Cryptography
-Imports System.IO
-
-
 Public Class Form1
     Public enable As Boolean
     Public executing As Boolean
@@ -60,11 +56,8 @@ Public Class Form1
                 If Not Dialog1.code.Contains(strProcPath) Then
                     alert(strProcPath & "  New")
                 Else
-                    Dim HashValue() As Byte
-                    Using fs As New FileStream(strProcPath, FileMode.Open, FileAccess.Read)
-                        HashValue = New SHA512Managed().ComputeHash(fs)
-                    End Using
-                    If System.Text.Encoding.ASCII.GetString(HashValue) <> Dialog1.code.Item(strProcPath).ToString Then
+                    Dim sign As String = Dialog1.filesign(strProcPath)
+                    If sign IsNot Nothing AndAlso sign <> Dialog1.code.Item(strProcPath).ToString Then
                         alert(strProcPath & "  Modified")
                     End If
                 End If
